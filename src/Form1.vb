@@ -23,6 +23,13 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         SetDefaults()
     End Sub
+    Private Sub SetDefaults()
+        SrcMatrix = ResetMatrix()
+        SrcAttribs.SetColorMatrix(SrcMatrix)
+        TexMatrix = ResetMatrix()
+        TexAttribs.SetColorMatrix(TexMatrix)
+        InitialSrcTileSize = OutputTile.Size
+    End Sub
     Private Sub LoadButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LoadButton.Click
         OpenImage()
     End Sub
@@ -272,10 +279,10 @@ Public Class Form1
                 InputTile.Height = InitialSrcTileSize.Height
             End If
             'set dimension controls
-            NUD1.Value = InputTile.Width
-            NUD2.Value = InputTile.Height
             NUD1.Maximum = MyImage.Width
             NUD2.Maximum = MyImage.Height
+            NUD1.Value = InputTile.Width
+            NUD2.Value = InputTile.Height
             TN.Refresh()
             InfLabel.Text = MyImage.Width & "x" & MyImage.Height
             TS1.Enabled = True
