@@ -684,8 +684,7 @@ Partial Class Form1
         '
         'HP
         '
-        Me.HP.HelpNamespace = "C:\Documents and Settings\Alnevan\Desktop\Alnevan\STUFF\VB\VB.NET\FloorTexture Gener" & _
-            "ator\bin\Release\FTGReference.chm"
+        Me.HP.HelpNamespace = "FTGReference.chm"
         '
         'Form1
         '
