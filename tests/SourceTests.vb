@@ -16,8 +16,9 @@ Public Class SourceTests
             Assert.Equal("400x300", f.InfLabel.Text)
             Assert.Equal({150D, 25D}, {f.NUD1.Value, f.NUD2.Value})
             f.OFD.FileName = WriteJpeg(50, 50, AddressOf Grey)
-            Answer(Nothing, False)
-            f.OpenSourceImageToolStripMenuItem.PerformClick()
+            Using Answer(Nothing, False)
+                f.OpenSourceImageToolStripMenuItem.PerformClick()
+            End Using
             Assert.Equal("400x300", f.InfLabel.Text)
             Assert.Equal({150D, 25D}, {f.NUD1.Value, f.NUD2.Value})
         End Using

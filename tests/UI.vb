@@ -8,22 +8,25 @@ Imports System.Reflection
 Module UI
     ''' <summary>
     ''' Answers the modal forms that open next, one answer each in turn: True clicks the form's
-    ''' AcceptButton, False closes it. Before it answers, look is handed the form.
+    ''' AcceptButton, False its CancelButton. Before it answers, look is handed the form. Dispose
+    ''' of the timer that it returns once the forms are answered.
     ''' </summary>
-    Sub Answer(ByVal look As Action(Of Form), ByVal ParamArray accept() As Boolean)
+    Function Answer(ByVal look As Action(Of Form), ByVal ParamArray accept() As Boolean) As Timer
         Dim answered As New List(Of Form)
-        Dim t As New Timer With {.Interval = 50}
+        Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               Dim open = Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Modal AndAlso o.Visible AndAlso Not answered.Contains(o)).ToList()
-                               If open.Count = 0 Then Exit Sub
-                               Dim m As Form = open(0)
-                               answered.Add(m)
-                               If look IsNot Nothing Then look(m)
-                               If accept(answered.Count - 1) Then m.AcceptButton.PerformClick() Else m.Close()
-                               If answered.Count = accept.Length Then t.Dispose()
+                               Dim m As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(o) o.Modal AndAlso o.Visible)
+                               If m Is Nothing Then Exit Sub
+                               ' A form still open after its answer (a file dialog that was not ready) is answered again.
+                               If Not answered.Contains(m) Then
+                                   answered.Add(m)
+                                   If look IsNot Nothing Then look(m)
+                               End If
+                               If accept(answered.IndexOf(m)) Then m.AcceptButton.PerformClick() Else m.CancelButton.PerformClick()
                            End Sub
         t.Start()
-    End Sub
+        Return t
+    End Function
 
     ''' <summary>Writes a JPEG whose pixels come from paint(x, y).</summary>
     Function WriteJpeg(ByVal w As Integer, ByVal h As Integer, ByVal paint As Func(Of Integer, Integer, Color)) As String
@@ -53,8 +56,9 @@ Module UI
     ''' <summary>Opens the image through Load Image, answering the file dialog with OK.</summary>
     Sub OpenImage(ByVal f As Form1, ByVal path As String)
         f.OFD.FileName = path
-        Answer(Nothing, True)
-        f.LoadButton.PerformClick()
+        Using Answer(Nothing, True)
+            f.LoadButton.PerformClick()
+        End Using
     End Sub
 
     ''' <summary>Opens a 400 x 300 gradient image and generates a texture from it.</summary>
