@@ -51,6 +51,8 @@ Public Class Form1
     Private Sub TBl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TBl.Click 'Rotate
         ' Thumbnail and full image are rotated together so the preview matches what gets sampled.
         MyThumbnail.RotateFlip(RotateFlipType.Rotate90FlipNone)
+        ' Mono's libgdiplus crashes rotating a 24-bit bitmap that has been drawn, so a fresh copy is rotated.
+        MyImage = MyImage.Clone()
         MyImage.RotateFlip(RotateFlipType.Rotate90FlipNone)
         TN.Refresh()
     End Sub
