@@ -68,6 +68,18 @@ Module UI
         Return f.PB.Image
     End Function
 
+    ''' <summary>Draws a control as it shows on the screen.</summary>
+    Function Drawn(ByVal c As Control) As Bitmap
+        Dim b As New Bitmap(c.Width, c.Height)
+        c.DrawToBitmap(b, New Rectangle(0, 0, b.Width, b.Height))
+        Return b
+    End Function
+
+    ''' <summary>The text of a message box, which Mono's message box form keeps in a field.</summary>
+    Function MessageText(ByVal box As Form) As String
+        Return String.Join("|", box.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(box)))
+    End Function
+
     ''' <summary>Moves a slider as a user does, so that its Scroll handler runs.</summary>
     Sub Scroll(ByVal bar As TrackBar, ByVal value As Integer)
         bar.Value = value
