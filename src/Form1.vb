@@ -213,6 +213,8 @@ Public Class Form1
                 Next
                 If Suspend Then Exit For
             Next
+            ' The last tile's offset is taken off again, so it does not build up from render to render.
+            SetBrightnessMatrix(BaseBrt, cm) : at.SetColorMatrix(cm)
             TSPB.Value = 0
             TSSL1.Text = "Ready"
             TSSL2.Text = ""
