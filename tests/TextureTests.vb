@@ -80,7 +80,7 @@ Public Class TextureTests
         Using f As Form1 = NewForm()
             Dim tex As Bitmap = Generate(f)
             Dim save = Function(item As ToolStripItem, quality As Integer, ok As Boolean) As String
-                           f.SFD.FileName = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".jpg")
+                           f.SFD.FileName = NewFile()
                            Using Answer(Sub(m) If TypeOf m Is Dialog1 Then CType(m, Dialog1).TB.Value = quality, True, ok)
                                item.PerformClick()
                            End Using

@@ -28,9 +28,24 @@ Module UI
         Return t
     End Function
 
+    ''' <summary>
+    ''' Where the tests write their files, emptied at each run: Mono's file dialog opens in the
+    ''' folder that it showed last, and lists the whole of it first.
+    ''' </summary>
+    Private ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "FloorTextureTests")
+
+    Sub New()
+        If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
+        IO.Directory.CreateDirectory(Folder)
+    End Sub
+
+    Function NewFile() As String
+        Return IO.Path.Combine(Folder, Guid.NewGuid().ToString() & ".jpg")
+    End Function
+
     ''' <summary>Writes a JPEG whose pixels come from paint(x, y).</summary>
     Function WriteJpeg(ByVal w As Integer, ByVal h As Integer, ByVal paint As Func(Of Integer, Integer, Color)) As String
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".jpg")
+        Dim path As String = NewFile()
         Using b As New Bitmap(w, h)
             For x As Integer = 0 To w - 1
                 For y As Integer = 0 To h - 1
