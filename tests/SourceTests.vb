@@ -20,12 +20,15 @@ Public Class SourceTests
             Assert.Equal({100D, 20D}, {f.NUD1.Value, f.NUD2.Value})
             Assert.True(f.TS1.Enabled)
             Assert.True(IsRed(Drawn(f.TN).GetPixel(1, 1)))
-            OpenImage(f, WriteJpeg(400, 300, AddressOf Grey))
+            f.OFD.FileName = WriteJpeg(400, 300, AddressOf Grey)
+            Using Answer(Nothing, True)
+                f.OpenSourceImageToolStripMenuItem.PerformClick()
+            End Using
             Assert.Equal("400x300", f.InfLabel.Text)
             Assert.Equal({150D, 25D}, {f.NUD1.Value, f.NUD2.Value})
             f.OFD.FileName = WriteJpeg(50, 50, AddressOf Grey)
             Using Answer(Nothing, False)
-                f.OpenSourceImageToolStripMenuItem.PerformClick()
+                f.LoadButton.PerformClick()
             End Using
             Assert.Equal("400x300", f.InfLabel.Text)
             Assert.Equal({150D, 25D}, {f.NUD1.Value, f.NUD2.Value})
