@@ -1,8 +1,4 @@
 Public Class SourceTests
-    Private Shared Function Grey(ByVal x As Integer, ByVal y As Integer) As Color
-        Return Color.FromArgb(100, 100, 100)
-    End Function
-
     ''' <summary>Black on the left half of a 300-pixel-wide image, white on the right.</summary>
     Private Shared Function LeftBlack(ByVal x As Integer, ByVal y As Integer) As Color
         Return If(x < 150, Color.Black, Color.White)
@@ -134,11 +130,11 @@ Public Class SourceTests
             Assert.Equal({51, 50}, {f.BrtB.Value, f.GmB.Value})
             Scroll(f.GmB, 100)
             f.GenerateButton.PerformClick()
-            Assert.InRange(CType(f.PB.Image, Bitmap).GetPixel(10, 10).R, 140, 160)
+            Assert.InRange(CType(f.PB.Image, Bitmap).GetPixel(10, 10).R, 169, 189)
             f.BtnDefault.PerformClick()
             Assert.Equal({0, 100}, {f.BrtB.Value, f.GmB.Value})
             f.GenerateButton.PerformClick()
-            Assert.InRange(CType(f.PB.Image, Bitmap).GetPixel(10, 10).R, 95, 105)
+            Assert.InRange(CType(f.PB.Image, Bitmap).GetPixel(10, 10).R, 123, 133)
         End Using
     End Sub
 End Class

@@ -1,8 +1,4 @@
 Public Class TextureTests
-    Private Shared Function Grey(ByVal x As Integer, ByVal y As Integer) As Color
-        Return Color.FromArgb(128, 128, 128)
-    End Function
-
     Private Shared Function Painted(ByVal b As Bitmap) As Boolean
         For x As Integer = 0 To b.Width - 1
             For y As Integer = 0 To b.Height - 1

@@ -61,6 +61,10 @@ Module UI
         Return Color.FromArgb(x Mod 256, y Mod 256, (x + y) Mod 256)
     End Function
 
+    Function Grey(ByVal x As Integer, ByVal y As Integer) As Color
+        Return Color.FromArgb(128, 128, 128)
+    End Function
+
     Function NewForm() As Form1
         Dim f As New Form1
         f.Show()
