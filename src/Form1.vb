@@ -54,6 +54,9 @@ Public Class Form1
         ' Mono's libgdiplus crashes rotating a 24-bit bitmap that has been drawn, so a fresh copy is rotated.
         MyImage = MyImage.Clone()
         MyImage.RotateFlip(RotateFlipType.Rotate90FlipNone)
+        ' Width and height swap, so the tile limits follow and a tile too large is cut to the image.
+        NUD1.Maximum = MyImage.Width
+        NUD2.Maximum = MyImage.Height
         TN.Refresh()
     End Sub
     Private Sub TBCor_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TBCor.Click
@@ -198,8 +201,8 @@ Public Class Form1
                     at.SetColorMatrix(cm) 'color map for contrast, brightness and gamma correction
                     OutTileX = (i * OutputTile.Width) - xOffSet
                     ' The anchor is kept between 0 and Width-InputTile.Width so the source
-                    ' rectangle stays inside the image. OpenImage limits the tile to the image
-                    ' size, so this range is never negative.
+                    ' rectangle stays inside the image. OpenImage and TBl_Click limit the tile to
+                    ' the image size, so this range is never negative.
                     InTileX = Int(Rnd() * (MyImage.Width - InputTile.Width)) 'to avoid drawing rectangles larger than the image
                     InTileY = Int(Rnd() * (MyImage.Height - InputTile.Height)) 'randomly chosen anchor point for drawing rectangles
                     Dim Dest As New Rectangle(OutTileX, OutTileY, OutputTile.Width, OutputTile.Height)

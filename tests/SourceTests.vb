@@ -35,9 +35,12 @@ Public Class SourceTests
     Public Sub RotateTurnsImageAndThumbnail()
         Using f As Form1 = NewForm()
             OpenImage(f, WriteJpeg(300, 200, AddressOf LeftBlack))
+            f.NUD1.Value = 300 : f.NUD2.Value = 200
             Dim bottomLeft As New Point(5, f.TN.ClientSize.Height - 5)
             Assert.True(Drawn(f.TN).GetPixel(bottomLeft.X, bottomLeft.Y).GetBrightness() < 0.2)
             f.TBl.PerformClick()
+            ' The whole-image tile is kept inside the turned image.
+            Assert.Equal({200D, 200D, 200D, 300D}, {f.NUD1.Value, f.NUD2.Value, f.NUD1.Maximum, f.NUD2.Maximum})
             ' A quarter turn clockwise brings the black left half to the top.
             Assert.True(Drawn(f.TN).GetPixel(bottomLeft.X, bottomLeft.Y).GetBrightness() > 0.8)
             Dim text As String = ""
