@@ -78,6 +78,7 @@ Public Class Form1
         MsgBox(s1 & s2 & s3, MsgBoxStyle.Information, "Image Information")
     End Sub
     Private Sub TBdel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TBdel.Click
+        If Render Then Suspend = True 'a running render stops before it draws from the deleted image
         MyImage = Nothing
         MyThumbnail = Nothing
         TN.Refresh()

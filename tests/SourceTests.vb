@@ -90,6 +90,11 @@ Public Class SourceTests
             Assert.False(f.TS1.Enabled)
             f.GenerateButton.PerformClick()
             Assert.Null(f.PB.Image)
+            ' Deleted while a render runs, the image stops it.
+            OpenImage(f, WriteJpeg(300, 200, AddressOf Grey))
+            AddHandler f.TSSL2.TextChanged, Sub() If f.TS1.Enabled Then f.BeginInvoke(New Action(AddressOf f.TBdel.PerformClick))
+            f.GenerateButton.PerformClick()
+            Assert.Equal({"No image", "Generate Texture"}, {f.InfLabel.Text, f.GenerateButton.Text})
         End Using
     End Sub
 
