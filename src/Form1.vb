@@ -245,6 +245,8 @@ Public Class Form1
     Private Sub RotR_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RotR.Click
         Dim im As Image = PB.Image
         im.RotateFlip(RotateFlipType.Rotate90FlipNone)
+        ' A corrected texture is a copy; the rendered one that corrections start from turns with it.
+        If im IsNot MyTexture Then MyTexture.RotateFlip(RotateFlipType.Rotate90FlipNone)
         ' A quarter turn swaps width and height, so the box is resized to the rotated image.
         PB.ClientSize = im.Size
         PB.Image = im
@@ -252,6 +254,7 @@ Public Class Form1
     Private Sub RotL_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RotL.Click
         Dim im As Image = PB.Image
         im.RotateFlip(RotateFlipType.Rotate270FlipNone)
+        If im IsNot MyTexture Then MyTexture.RotateFlip(RotateFlipType.Rotate270FlipNone)
         PB.ClientSize = im.Size
         PB.Image = im
     End Sub

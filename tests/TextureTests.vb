@@ -106,6 +106,12 @@ Public Class TextureTests
             Assert.Equal(tex.Size, f.PB.ClientSize)
             Assert.Equal(tex.GetPixel(0, 0), CType(f.PB.Image, Bitmap).GetPixel(0, 0))
             Assert.Equal(tex.GetPixel(382, 375), CType(f.PB.Image, Bitmap).GetPixel(382, 375))
+            ' A corrected texture turns, and keeps its turn through the next correction.
+            f.FinCor.PerformClick()
+            Scroll(f.BrtB, 51)
+            f.RotR.PerformClick()
+            Scroll(f.BrtB, 0)
+            Assert.Equal(tex.GetPixel(0, 375), CType(f.PB.Image, Bitmap).GetPixel(0, 0))
         End Using
     End Sub
 
