@@ -340,7 +340,7 @@ Public Class Form1
         PB.Image = im
     End Sub
     Private Sub SaveTexture()
-        If MyImage Is Nothing Then Exit Sub
+        If PB.Image Is Nothing Then Exit Sub
         Dim im As Image = PB.Image
         Dim myEncoder As Imaging.ImageCodecInfo
         Dim SplashScreenParam As Imaging.EncoderParameters
