@@ -52,7 +52,9 @@ Public Class Form1
         ' Thumbnail and full image are rotated together so the preview matches what gets sampled.
         MyThumbnail.RotateFlip(RotateFlipType.Rotate90FlipNone)
         ' Mono's libgdiplus crashes rotating a 24-bit bitmap that has been drawn, so a fresh copy is rotated.
+        Dim Original As Bitmap = MyImage
         MyImage = MyImage.Clone()
+        Original.Dispose()
         MyImage.RotateFlip(RotateFlipType.Rotate90FlipNone)
         ' Width and height swap, so the tile limits follow and a tile too large is cut to the image.
         NUD1.Maximum = MyImage.Width
@@ -79,6 +81,7 @@ Public Class Form1
     End Sub
     Private Sub TBdel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TBdel.Click
         If Render Then Suspend = True 'a running render stops before it draws from the deleted image
+        MyImage.Dispose() : MyThumbnail.Dispose()
         MyImage = Nothing
         MyThumbnail = Nothing
         TN.Refresh()
@@ -274,7 +277,9 @@ Public Class Form1
     Private Sub OpenImage()
         If OFD.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ImgFile = OFD.FileName
+            Dim Previous As Bitmap = MyImage
             MyImage = Image.FromFile(ImgFile)
+            If Previous IsNot Nothing Then Previous.Dispose() : MyThumbnail.Dispose()
             MyThumbnail = MyImage.GetThumbnailImage(TN.ClientSize.Width, TN.ClientSize.Height, Nothing, IntPtr.Zero)
             Loaded = True
             ' Tile sizes larger than the image would give a negative range for the random anchor
