@@ -220,6 +220,7 @@ Public Class Form1
                 Next
                 If Suspend Then Exit For
             Next
+            g.Dispose()
             ' The last tile's offset is taken off again, so it does not build up from render to render.
             SetBrightnessMatrix(BaseBrt, cm) : at.SetColorMatrix(cm)
             TSPB.Value = 0
@@ -233,6 +234,8 @@ Public Class Form1
             Label9.Text = "Brightness: " & BrtB.Value
             TexBrightness = 0
             TexGamma = 1
+            If PB.Image IsNot Nothing Then PB.Image.Dispose()
+            If MyTexture IsNot Nothing Then MyTexture.Dispose()
             PB.Image = Texture
             MyTexture = Texture
             Render = False
@@ -342,6 +345,8 @@ Public Class Form1
         Dim im As Image = MyTexture.Clone ' after modifying, the picure box image has to looked upon as another bitmap
         Dim g As Graphics = Graphics.FromImage(im)
         g.DrawImage(im, PB.ClientRectangle, 0, 0, im.Width, im.Height, GraphicsUnit.Pixel, TexAttribs)
+        g.Dispose()
+        If PB.Image IsNot MyTexture Then PB.Image.Dispose()
         PB.Image = im
     End Sub
     Private Sub SaveTexture()
