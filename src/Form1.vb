@@ -353,16 +353,16 @@ Public Class Form1
         If PB.Image Is Nothing Then Exit Sub
         Dim im As Image = PB.Image
         Dim myEncoder As Imaging.ImageCodecInfo
-        Dim SplashScreenParam As Imaging.EncoderParameters
+        Dim EncoderParams As Imaging.EncoderParameters
         Dim FileName As String = ""
         myEncoder = GetEncoderInfo("image/jpeg")
-        SplashScreenParam = New Imaging.EncoderParameters(1)
+        EncoderParams = New Imaging.EncoderParameters(1)
         If SFD.ShowDialog() = DialogResult.OK Then
             FileName = SFD.FileName
             If Dialog1.ShowDialog = DialogResult.OK Then
-                SplashScreenParam.Param(0) = New Imaging.EncoderParameter( _
+                EncoderParams.Param(0) = New Imaging.EncoderParameter( _
                     Imaging.Encoder.Quality, CLng(Dialog1.TB.Value))
-                im.Save(FileName, myEncoder, SplashScreenParam)
+                im.Save(FileName, myEncoder, EncoderParams)
             End If
         End If
     End Sub
