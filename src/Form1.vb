@@ -70,12 +70,10 @@ Public Class Form1
     End Sub
     Private Sub TBi_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TBi.Click
         Dim s1, s2, s3 As String
-        Dim s5 As String = vbCrLf
         Dim FileSize As Long = Math.Round(My.Computer.FileSystem.GetFileInfo(ImgFile).Length / 1024, 1)
-        Dim PixelFormat As Imaging.PixelFormat = MyImage.PixelFormat
-        Dim BitDepth As Integer = Image.GetPixelFormatSize(PixelFormat)
-        s1 = "Image size: " & MyImage.Width & " x " & MyImage.Height & s5
-        s2 = "Bit depth: " & BitDepth & " bits/pixel" & s5
+        Dim BitDepth As Integer = Image.GetPixelFormatSize(MyImage.PixelFormat)
+        s1 = "Image size: " & MyImage.Width & " x " & MyImage.Height & vbCrLf
+        s2 = "Bit depth: " & BitDepth & " bits/pixel" & vbCrLf
         s3 = "File: " & System.IO.Path.GetFileName(ImgFile) & " (" & FileSize & " kB)"
         MsgBox(s1 & s2 & s3, MsgBoxStyle.Information, "Image Information")
     End Sub
@@ -351,18 +349,15 @@ Public Class Form1
     End Sub
     Private Sub SaveTexture()
         If PB.Image Is Nothing Then Exit Sub
-        Dim im As Image = PB.Image
         Dim myEncoder As Imaging.ImageCodecInfo
         Dim EncoderParams As Imaging.EncoderParameters
-        Dim FileName As String = ""
         myEncoder = GetEncoderInfo("image/jpeg")
         EncoderParams = New Imaging.EncoderParameters(1)
         If SFD.ShowDialog() = DialogResult.OK Then
-            FileName = SFD.FileName
             If Dialog1.ShowDialog = DialogResult.OK Then
                 EncoderParams.Param(0) = New Imaging.EncoderParameter( _
                     Imaging.Encoder.Quality, CLng(Dialog1.TB.Value))
-                im.Save(FileName, myEncoder, EncoderParams)
+                PB.Image.Save(SFD.FileName, myEncoder, EncoderParams)
             End If
         End If
     End Sub
