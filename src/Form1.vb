@@ -327,10 +327,7 @@ Public Class Form1
         End With
         Return cm
     End Function
-    ''' <summary>
-    ''' ByRef so the caller's matrix variable receives the change.
-    ''' </summary>
-    Private Sub SetBrightnessMatrix(ByVal brt As Single, ByRef cm As Imaging.ColorMatrix)
+    Private Sub SetBrightnessMatrix(ByVal brt As Single, ByVal cm As Imaging.ColorMatrix)
         With cm
             ' Only the translation row for red, green and blue is changed. The scale entries and
             ' alpha are left as they are.
